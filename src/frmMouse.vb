@@ -117,8 +117,8 @@ Public Class frmMouse
 
     ''' <summary>
     ''' Fills both size lists with 20.0 to 200.0 cm in 0.1 steps. The running sum of 0.1 picks up
-    ''' binary rounding error, so Str can return a long tail of digits. Each string is cut to one
-    ''' decimal, and a whole number such as "20" gets ".0" added.
+    ''' binary rounding error, which can fall just below a step (75.8999...), so each value is
+    ''' rounded to one decimal before Str. A whole number such as "20" gets ".0" added.
     ''' </summary>
     Private Sub Wypełnij_Pola_ComboBox()
         Dim i As Double
@@ -128,7 +128,7 @@ Public Class frmMouse
         i = 20
         Do
             ' Pola szerokości monitora i wysokości monitora
-            tmp = Trim(Str(i))
+            tmp = Trim(Str(Math.Round(i, 1)))
             If InStr(tmp, ".") = 0 Then tmp = tmp & ".0"
             it = InStr(tmp, ".")
             ttmp = Mid(tmp, 1, it - 1) & "." & Mid(tmp, it + 1, 1)
