@@ -101,10 +101,10 @@ Module Pomocnik
         Return wynik.Trim()
     End Function
 
-    ''' <summary>Waits up to 20 s for an X window whose name matches, and returns its id.</summary>
-    Public Function CzekajNaOkno(nazwa As String, Optional widoczne As Boolean = True) As String
+    ''' <summary>Waits up to 20 s for a shown X window whose name matches, and returns its id.</summary>
+    Public Function CzekajNaOkno(nazwa As String) As String
         For i = 1 To 100
-            Dim okna = Xdotool("search " & If(widoczne, "--onlyvisible ", "") & "--name """ & nazwa & """")
+            Dim okna = Xdotool("search --onlyvisible --name """ & nazwa & """")
             If okna <> "" Then Return okna.Split(CChar(vbLf))(0)
             Thread.Sleep(200)
         Next
@@ -135,9 +135,24 @@ Module Pomocnik
         Return Process.Start(start)
     End Function
 
+    Private Function PlikUstawień(dom As String) As String
+        Return Path.Combine(dom, ".mono/registry/CurrentUser/software/vb and vba program settings/mousemeter/ustawienia/values.xml")
+    End Function
+
+    ''' <summary>
+    ''' Waits until the program in its own process has saved its settings, which Mono writes to disk a
+    ''' few seconds after Load.
+    ''' </summary>
+    Public Sub CzekajNaUstawienia(dom As String)
+        For i = 1 To 150
+            If File.Exists(PlikUstawień(dom)) Then Return
+            Thread.Sleep(200)
+        Next
+        Throw New TimeoutException("Program nie zapisał ustawień.")
+    End Sub
+
     ''' <summary>Reads a value that the program saved in its own HOME (Mono keeps a key's values in values.xml).</summary>
     Public Function UstawienieProgramu(dom As String, nazwa As String) As String
-        Dim plik = Path.Combine(dom, ".mono/registry/CurrentUser/software/vb and vba program settings/mousemeter/ustawienia/values.xml")
-        Return XDocument.Load(plik).Root.Elements("value").Where(Function(v) v.@name = nazwa).Select(Function(v) v.Value).FirstOrDefault()
+        Return XDocument.Load(PlikUstawień(dom)).Root.Elements("value").Where(Function(v) v.@name = nazwa).Select(Function(v) v.Value).FirstOrDefault()
     End Function
 End Module

@@ -9,7 +9,7 @@ Public Class ProcesTesty
         Dim dom = NowyKatalog()
         Dim pierwsza = UruchomProgram(dom)
         Try
-            CzekajNaOkno("^Pomiar Myszy", widoczne:=False)
+            CzekajNaUstawienia(dom)
             Dim druga = UruchomProgram(dom)
             CzekajNaOkno("^Program jest ju")
             Xdotool("mousemove --window " & CzekajNaOkno("^OK$") & " 5 5 click 1")
@@ -39,6 +39,7 @@ Public Class ProcesTesty
                 If Not Xdotool("getwindowgeometry " & panel).Contains("Geometry: 2x") Then Exit For
                 Threading.Thread.Sleep(200)
             Next
+            CzekajNaUstawienia(dom)
             Xdotool("mousemove 600 300")
             Threading.Thread.Sleep(500)
             Xdotool("mousemove 13 12 click 3")
