@@ -7,13 +7,15 @@ Imports MouseMeter
 ''' </summary>
 Public Class FormularzTesty
 
+    ''' <summary>Today's date as the program stores and shows it under pl-PL.</summary>
+    Private Shared ReadOnly Dziś As String = Today.ToString("dd.MM.yyyy")
+
     Private Shared Function Autostart() As Microsoft.Win32.RegistryKey
         Return Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
     End Function
 
     <Fact>
     Public Sub Start_PierwszeUruchomienieZapisujeDomyślne_KolejneJeOdczytuje()
-        Dim dziś = Today.ToString("dd.MM.yyyy")
         Autostart().DeleteValue(Tytuł, False)
         ZFormularzem(Sub(f)
                          Assert.Equal(FormWindowState.Minimized, f.WindowState)
@@ -21,13 +23,13 @@ Public Class FormularzTesty
                          For Each lista In {f.ComboBox1, f.ComboBox2}
                              Assert.Equal(Enumerable.Range(200, 1801).Select(Function(d) (d / 10).ToString("0.0", Globalization.CultureInfo.InvariantCulture)), lista.Items.Cast(Of String).Take(1801))
                          Next
-                         For Each nazwa_wartość In {"Wynik=4", "Szerokość Ekranu=37.7", "Wysokość Ekranu=30.1", "Przebieg_Px=0", "Przebieg_Cm=0", "Start Pomiaru=" & dziś, "Form_X=200", "Form_Y=200"}
+                         For Each nazwa_wartość In {"Wynik=4", "Szerokość Ekranu=37.7", "Wysokość Ekranu=30.1", "Przebieg_Px=0", "Przebieg_Cm=0", "Start Pomiaru=" & Dziś, "Form_X=200", "Form_Y=200"}
                              Dim para = nazwa_wartość.Split("="c)
                              Assert.Equal(para(1), Ustawienie(para(0)))
                          Next
                          Assert.True(f.RadioButton5.Checked)
                          Assert.Equal("37.7", f.ComboBox1.Text)
-                         Assert.Equal("Od dnia - " & dziś & " - kursor myszy przebył:", f.Label4.Text)
+                         Assert.Equal("Od dnia - " & Dziś & " - kursor myszy przebył:", f.Label4.Text)
                          Assert.False(f.AutostartToolStripMenuItem.Checked)
                          Dim ekran = Screen.AllScreens.Last().Bounds
                          Assert.Equal(37.7 / ekran.Right, f.Ekran_X_Dz)
@@ -240,7 +242,7 @@ Public Class FormularzTesty
         f.TabControl1.SelectedTab = f.TabPage2
     End Sub
 
-    Private Shared ReadOnly PlikWTemp As String = Path.Combine(Environ("TEMP"), "Mouse_Recorder_" & Today.ToString("dd.MM.yyyy") & ".Reg")
+    Private Shared ReadOnly PlikWTemp As String = Path.Combine(Environ("TEMP"), "Mouse_Recorder_" & Dziś & ".Reg")
 
     <Fact>
     Public Sub Eksport_ZapisujePlikRegZastępującIstniejący()
@@ -256,7 +258,7 @@ Public Class FormularzTesty
         Assert.Equal({"Windows Registry Editor Version 5.00", ""}, linie.Take(2))
         Assert.Equal("[HKEY_CURRENT_USER\SOFTWARE\VB And VBA Program Settings\MouseMeter\Ustawienia]", linie(2), ignoreCase:=True)
         Assert.Equal({"""Form_X""=""200""", """Form_Y""=""200""", """Przebieg_Cm""=""0""", """Przebieg_Px""=""0""",
-                      """Start Pomiaru""=""" & Today.ToString("dd.MM.yyyy") & """", """Szerokość Ekranu""=""37.7""",
+                      """Start Pomiaru""=""" & Dziś & """", """Szerokość Ekranu""=""37.7""",
                       """Wynik""=""4""", """Wysokość Ekranu""=""30.1"""}, linie.Skip(3).OrderBy(Function(l) l, StringComparer.Ordinal))
         Assert.False(File.Exists(PlikWTemp))
     End Sub
@@ -287,9 +289,9 @@ Public Class FormularzTesty
                          f.Reset.PerformClick()
                          Assert.Single(okna)
                          Assert.Equal({0.0, 0.0}, {f.Przebieg_Px, f.Przebieg_Cm})
-                         Assert.Equal({"0", "0", Today.ToString("dd.MM.yyyy")}, {Ustawienie("Przebieg_Px"), Ustawienie("Przebieg_Cm"), Ustawienie("Start Pomiaru")})
+                         Assert.Equal({"0", "0", Dziś}, {Ustawienie("Przebieg_Px"), Ustawienie("Przebieg_Cm"), Ustawienie("Start Pomiaru")})
                          Assert.Equal("0,0 km", f.Label3.Text)
-                         Assert.Equal("Od dnia - " & Today.ToString("dd.MM.yyyy") & " - kursor myszy przebył:", f.Label4.Text)
+                         Assert.Equal("Od dnia - " & Dziś & " - kursor myszy przebył:", f.Label4.Text)
                      End Sub)
     End Sub
 
