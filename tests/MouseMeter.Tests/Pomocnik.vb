@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Reflection
 Imports System.Runtime.ExceptionServices
+Imports System.Text.RegularExpressions
 Imports System.Threading
 
 ''' <summary>
@@ -93,13 +94,63 @@ Module Pomocnik
         Return podpisy
     End Function
 
-    ''' <summary>Runs xdotool on the test's display and returns what it printed.</summary>
-    Public Function Xdotool(argumenty As String) As String
-        Dim p = Process.Start(New ProcessStartInfo("xdotool", argumenty) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+    ''' <summary>Runs a program on the test's display and returns what it printed.</summary>
+    Public Function Wyjście(program As String, argumenty As String) As String
+        Dim p = Process.Start(New ProcessStartInfo(program, argumenty) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim wynik = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
         Return wynik.Trim()
     End Function
+
+    Public Function Xdotool(argumenty As String) As String
+        Return Wyjście("xdotool", argumenty)
+    End Function
+
+    ''' <summary>Waits up to 20 s for the condition and tells whether it came true.</summary>
+    Public Function Czekaj(warunek As Func(Of Boolean)) As Boolean
+        For i = 1 To 100
+            If warunek() Then Return True
+            Thread.Sleep(200)
+        Next
+        Return False
+    End Function
+
+    ''' <summary>A system tray: trayer's panel at the top left, as wide as its icons (2 px when empty).</summary>
+    Public Function UruchomZasobnik() As Process
+        Return Process.Start("trayer", "--edge top --align left --widthtype request --height 24")
+    End Function
+
+    Public Function SzerokośćPanelu(panel As String) As Integer
+        Return CInt(Regex.Match(Xdotool("getwindowgeometry " & panel), "Geometry: (\d+)x").Groups(1).Value)
+    End Function
+
+    ''' <summary>The id of the button with the given text among a window's children (xwininfo's tree).</summary>
+    Public Function PrzyciskOkna(okno As String, tekst As String) As String
+        Return Regex.Match(Wyjście("xwininfo", "-tree -id " & okno), "(0x[0-9a-f]+) """ & tekst & """:").Groups(1).Value
+    End Function
+
+    ''' <summary>
+    ''' The text painted in a window, read off the screen with tesseract: Mono draws a message box's
+    ''' text itself, in no window of its own. Line breaks come back as spaces.
+    ''' </summary>
+    Public Function TekstOkna(okno As String) As String
+        Dim g = Regex.Match(Xdotool("getwindowgeometry " & okno), "Position: (\d+),(\d+).*Geometry: (\d+)x(\d+)", RegexOptions.Singleline).Groups
+        Dim plik = Path.Combine(NowyKatalog(), "okno.png")
+        Using obraz As New Bitmap(CInt(g(3).Value), CInt(g(4).Value)), grafika = Graphics.FromImage(obraz)
+            grafika.CopyFromScreen(CInt(g(1).Value), CInt(g(2).Value), 0, 0, obraz.Size)
+            obraz.Save(plik, Imaging.ImageFormat.Png)
+        End Using
+        Return Regex.Replace(Wyjście("tesseract", """" & plik & """ stdout -l pol"), "\s+", " ")
+    End Function
+
+    ''' <summary>Ends a process that a test started if it still runs, throwing nothing that would hide a failed assertion.</summary>
+    Public Sub Zakończ(p As Process)
+        Try
+            If p IsNot Nothing AndAlso Not p.HasExited Then p.Kill()
+            p?.WaitForExit(5000)
+        Catch ex As Exception
+        End Try
+    End Sub
 
     ''' <summary>Waits up to 20 s for a shown X window whose name matches, and returns its id.</summary>
     Public Function CzekajNaOkno(nazwa As String) As String

@@ -1,22 +1,42 @@
 ''' <summary>
 ''' The jobs that end the program's process, run on the built program started as its own process
-''' under the test's display and driven from outside with xdotool.
+''' under the test's display and driven from outside with xdotool. Each test ends, in Finally, what
+''' it started and what still runs, so that no copy is left to count as a running one.
 ''' </summary>
 Public Class ProcesTesty
 
+    ''' <summary>
+    ''' The second copy warns in a box and, after OK, ends its form: its icon leaves trayer's panel
+    ''' and the first copy goes on. Under Mono the second process itself may linger without a window
+    ''' for a while, so its end is only waited for.
+    ''' </summary>
     <Fact>
     Public Sub DrugaKopia_OstrzegaIKończySię()
         Dim dom = NowyKatalog()
-        Dim pierwsza = UruchomProgram(dom)
+        Dim zasobnik = UruchomZasobnik()
+        Dim pierwsza As Process = Nothing, druga As Process = Nothing
         Try
+            Dim panel = CzekajNaOkno("^panel$")
+            pierwsza = UruchomProgram(dom)
+            Assert.True(Czekaj(Function() SzerokośćPanelu(panel) > 2))
             CzekajNaUstawienia(dom)
-            Dim druga = UruchomProgram(dom)
-            CzekajNaOkno("^Program jest ju")
-            Xdotool("mousemove --window " & CzekajNaOkno("^OK$") & " 5 5 click 1")
-            Assert.True(druga.WaitForExit(20000))
+            Dim jednaIkona = SzerokośćPanelu(panel)
+            druga = UruchomProgram(dom)
+            ' xdotool's search matches no Polish letter in a window's name.
+            Dim okno = CzekajNaOkno("^Program jest ju")
+            Assert.Equal("Program jest już załączony.", Xdotool("getwindowname " & okno))
+            Assert.Contains("Jest już uruchomiona inna kopia programu. Sprawdź w Zasobniku Systemowym - Tray'u.", TekstOkna(okno))
+            Assert.True(Czekaj(Function() SzerokośćPanelu(panel) > jednaIkona))
+            Dim dwieIkony = SzerokośćPanelu(panel)
+            Xdotool("mousemove --window " & PrzyciskOkna(okno, "OK") & " 5 5 click 1")
+            Assert.True(Czekaj(Function() SzerokośćPanelu(panel) < dwieIkony))
+            Assert.True(Czekaj(Function() Xdotool("search --onlyvisible --name ""^Program jest ju""") = ""))
             Assert.False(pierwsza.HasExited)
+            druga.WaitForExit(10000)
         Finally
-            pierwsza.Kill()
+            Zakończ(druga)
+            Zakończ(pierwsza)
+            Zakończ(zasobnik)
         End Try
     End Sub
 
@@ -28,17 +48,14 @@ Public Class ProcesTesty
     <Fact>
     Public Sub ZakończZZasobnika_ZapisujeLicznikiIKończy()
         Dim dom = NowyKatalog()
-        Dim zasobnik = Process.Start("trayer", "--edge top --align left --widthtype request --height 24")
+        Dim zasobnik = UruchomZasobnik()
         Dim program As Process = Nothing
         Try
             Dim panel = CzekajNaOkno("^panel$")
             Xdotool("mousemove 300 300")
             program = UruchomProgram(dom)
             ' The panel is 2 px wide until the program's icon docks in it.
-            For i = 1 To 100
-                If Not Xdotool("getwindowgeometry " & panel).Contains("Geometry: 2x") Then Exit For
-                Threading.Thread.Sleep(200)
-            Next
+            Assert.True(Czekaj(Function() SzerokośćPanelu(panel) > 2))
             CzekajNaUstawienia(dom)
             Xdotool("mousemove 600 300")
             Threading.Thread.Sleep(500)
@@ -46,11 +63,11 @@ Public Class ProcesTesty
             Threading.Thread.Sleep(700)
             Xdotool("key Up Return")
             Assert.True(program.WaitForExit(20000))
-            Assert.Contains("Geometry: 2x", Xdotool("getwindowgeometry " & panel))
+            Assert.Equal(2, SzerokośćPanelu(panel))
             Assert.True(CLng(UstawienieProgramu(dom, "Przebieg_Px")) >= 300)
         Finally
-            If program IsNot Nothing AndAlso Not program.HasExited Then program.Kill()
-            zasobnik.Kill()
+            Zakończ(program)
+            Zakończ(zasobnik)
         End Try
     End Sub
 End Class
