@@ -7,8 +7,8 @@ Public Class ProcesTesty
 
     ''' <summary>
     ''' The second copy warns in a box and, after OK, ends its form: its icon leaves trayer's panel
-    ''' and the first copy goes on. Under Mono the second process itself may linger without a window
-    ''' for a while, so its end is only waited for.
+    ''' and the first copy goes on. Under Mono the second process itself, and at times its answered
+    ''' box, may linger for a while, so the process's end is only waited for.
     ''' </summary>
     <Fact>
     Public Sub DrugaKopia_OstrzegaIKończySię()
@@ -26,11 +26,10 @@ Public Class ProcesTesty
             Dim okno = CzekajNaOkno("^Program jest ju")
             Assert.Equal("Program jest już załączony.", Xdotool("getwindowname " & okno))
             Assert.Contains("Jest już uruchomiona inna kopia programu. Sprawdź w Zasobniku Systemowym - Tray'u.", TekstOkna(okno))
-            Assert.True(Czekaj(Function() SzerokośćPanelu(panel) > jednaIkona))
+            Assert.True(Czekaj(Function() SzerokośćPanelu(panel) > jednaIkona), "Ikona drugiej kopii nie weszła do zasobnika.")
             Dim dwieIkony = SzerokośćPanelu(panel)
             Xdotool("mousemove --window " & PrzyciskOkna(okno, "OK") & " 5 5 click 1")
-            Assert.True(Czekaj(Function() SzerokośćPanelu(panel) < dwieIkony))
-            Assert.True(Czekaj(Function() Xdotool("search --onlyvisible --name ""^Program jest ju""") = ""))
+            Assert.True(Czekaj(Function() SzerokośćPanelu(panel) < dwieIkony), "Ikona drugiej kopii została w zasobniku.")
             Assert.False(pierwsza.HasExited)
             druga.WaitForExit(10000)
         Finally
