@@ -20,6 +20,9 @@ Public Class ProcesTesty
             pierwsza = UruchomProgram(dom)
             Assert.True(Czekaj(Function() SzerokośćPanelu(panel) > 2))
             CzekajNaUstawienia(dom)
+            ' Mono raises Load a second time just after the first has saved the settings; if the
+            ' second copy already ran then, the first copy's own check would find it too.
+            Threading.Thread.Sleep(1000)
             Dim jednaIkona = SzerokośćPanelu(panel)
             druga = UruchomProgram(dom)
             ' xdotool's search matches no Polish letter in a window's name.
