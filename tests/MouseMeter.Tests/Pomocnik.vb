@@ -106,9 +106,9 @@ Module Pomocnik
         Return Wyjście("xdotool", argumenty)
     End Function
 
-    ''' <summary>Waits up to 20 s for the condition and tells whether it came true.</summary>
-    Public Function Czekaj(warunek As Func(Of Boolean)) As Boolean
-        For i = 1 To 100
+    ''' <summary>Waits up to the given seconds for the condition and tells whether it came true.</summary>
+    Public Function Czekaj(warunek As Func(Of Boolean), Optional sekundy As Integer = 20) As Boolean
+        For i = 1 To sekundy * 5
             If warunek() Then Return True
             Thread.Sleep(200)
         Next
@@ -154,11 +154,11 @@ Module Pomocnik
 
     ''' <summary>Waits up to 20 s for a shown X window whose name matches, and returns its id.</summary>
     Public Function CzekajNaOkno(nazwa As String) As String
-        For i = 1 To 100
-            Dim okna = Xdotool("search --onlyvisible --name """ & nazwa & """")
-            If okna <> "" Then Return okna.Split(CChar(vbLf))(0)
-            Thread.Sleep(200)
-        Next
+        Dim okna = ""
+        If Czekaj(Function()
+                      okna = Xdotool("search --onlyvisible --name """ & nazwa & """")
+                      Return okna <> ""
+                  End Function) Then Return okna.Split(CChar(vbLf))(0)
         Throw New TimeoutException("Nie ma okna " & nazwa)
     End Function
 
@@ -191,14 +191,11 @@ Module Pomocnik
     End Function
 
     ''' <summary>
-    ''' Waits until the program in its own process has saved its settings, which Mono writes to disk a
-    ''' few seconds after Load.
+    ''' Waits up to 30 s until the program in its own process has saved its settings, which its Load
+    ''' does.
     ''' </summary>
     Public Sub CzekajNaUstawienia(dom As String)
-        For i = 1 To 150
-            If File.Exists(PlikUstawień(dom)) Then Return
-            Thread.Sleep(200)
-        Next
+        If Czekaj(Function() File.Exists(PlikUstawień(dom)), 30) Then Return
         Throw New TimeoutException("Program nie zapisał ustawień.")
     End Sub
 
