@@ -865,10 +865,11 @@ Public Class frmMouse
 
         Tmp1 = Environ("TEMP")
         Data = Today()
-        Tmp2 = "Mouse_Recorder_" & Data.ToShortDateString & ".Reg"
+        Tmp2 = "Mouse_Recorder_" & Replace(Data.ToShortDateString, "/", "-") & ".Reg"
 
         ' The .reg file is built in TEMP under the default name, then moved to the chosen path.
-        ' The name contains today's date in the current culture's short format.
+        ' The name contains today's date in the current culture's short format, with any slash,
+        ' which would be taken for a folder, written as a dash.
         Kopiuj_Klucz_Do_Reg_W_Temp(Tmp2)
 
         ofd.Filter = ("Plik rejestru|*.Reg")

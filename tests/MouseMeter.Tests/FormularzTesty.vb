@@ -263,15 +263,19 @@ Public Class FormularzTesty
         Assert.False(File.Exists(PlikWTemp))
     End Sub
 
+    ''' <summary>The file name holds today's date in the culture's short format, with any slash as a dash.</summary>
     <Fact>
     Public Sub Eksport_AnulujZostawiaPlikWTemp()
-        File.Delete(PlikWTemp)
-        ZFormularzem(Sub(f)
-                         PokażUstawienia(f)
-                         Odpowiedz({"Cancel"})
-                         f.Eksport.PerformClick()
-                     End Sub)
-        Assert.Contains("""Wynik""=""4""", File.ReadAllLines(PlikWTemp))
+        For Each kultura_plik In {("pl-PL", PlikWTemp), ("en-US", Path.Combine(Environ("TEMP"), "Mouse_Recorder_" & Today.ToString("M-d-yyyy") & ".Reg"))}
+            File.Delete(kultura_plik.Item2)
+            ZFormularzem(Sub(f)
+                             Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(kultura_plik.Item1)
+                             PokażUstawienia(f)
+                             Odpowiedz({"Cancel"})
+                             f.Eksport.PerformClick()
+                         End Sub)
+            Assert.Contains("""Wynik""=""4""", File.ReadAllLines(kultura_plik.Item2))
+        Next
     End Sub
 
     <Fact>
