@@ -25,7 +25,8 @@ Public Class frmMouse
     Public Ekran_Y_Za As Double
 
     ''' <summary>
-    ''' Centimetres per pixel, computed once in frmMouse_Load from the pairs above.
+    ''' Centimetres per pixel, computed in frmMouse_Load from the pairs above and again when a size
+    ''' is chosen in its list.
     ''' </summary>
     Public Ekran_X_Dz As Double
     Public Ekran_Y_Dz As Double
@@ -150,6 +151,7 @@ Public Class frmMouse
             ' sizes read back the same regardless of regional settings.
             SaveSetting(My.Application.Info.Title, "Ustawienia", "Szerokość Ekranu", Trim(ComboBox1.Text))
             Ekran_X_Cm = Val(ComboBox1.Text)
+            Ekran_X_Dz = Ekran_X_Cm / Ekran_X_Px
         End If
     End Sub
 
@@ -161,6 +163,7 @@ Public Class frmMouse
             End If
             SaveSetting(My.Application.Info.Title, "Ustawienia", "Wysokość Ekranu", Trim(ComboBox2.Text))
             Ekran_Y_Cm = Val(ComboBox2.Text)
+            Ekran_Y_Dz = Ekran_Y_Cm / Ekran_Y_Px
         End If
     End Sub
 

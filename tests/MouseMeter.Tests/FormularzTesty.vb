@@ -148,6 +148,9 @@ Public Class FormularzTesty
                          Assert.Equal("50.5", Ustawienie("Szerokość Ekranu"))
                          Assert.Equal("40.2", Ustawienie("Wysokość Ekranu"))
                          Assert.Equal({50.5, 40.2}, {f.Ekran_X_Cm, f.Ekran_Y_Cm})
+                         ' The scale follows the new size at once.
+                         Dim ekran = Screen.AllScreens.Last().Bounds
+                         Assert.Equal({50.5 / ekran.Right, 40.2 / ekran.Bottom}, {f.Ekran_X_Dz, f.Ekran_Y_Dz})
                          DeleteSetting(Tytuł, "Ustawienia", "Szerokość Ekranu")
                          f.Ekran_X_Cm = 60
                          f.ComboBox1.SelectedIndex = f.ComboBox1.FindString("60.0")
