@@ -107,9 +107,11 @@ Public Class frmMouse
 
     ''' <summary>
     ''' Saves the counters when the form closes through the normal close path. The End-based exits
-    ''' never reach this event.
+    ''' never reach this event. Before the end of frmMouse_Load, as when a second copy exits from
+    ''' CheckForExistingInstance, the counters are not read yet and nothing is saved.
     ''' </summary>
     Private Sub frmMouse_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        If Not Start_F Then Exit Sub
         ' Zapisuje zmierzoną odległość w rejestrze - do Windows
         ' Zapisuje rozmiary ekranu
         SaveSetting(My.Application.Info.Title, "Ustawienia", "Przebieg_Px", Trim(Str(Przebieg_Px)))
