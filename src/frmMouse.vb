@@ -407,8 +407,10 @@ Public Class frmMouse
                 Label3.Text = Cyfr & Units
                 NotifyIcon1.Text = Cyfr & Units
             Case " m"
-                ' Two decimals are shown, i.e. whole centimetres.
+                ' Two decimals are shown, i.e. whole centimetres. Less than 1 cm is shown as 0,00 m,
+                ' since Str writes so small a value with an exponent.
                 kopia_Cyfrp = Przebieg_Cm / 100
+                If kopia_Cyfrp < 0.01 Then kopia_Cyfrp = 0
                 ' Symulacja przecinka w tym przypadku za pomocą dwóch pól bezpr_cyfr i bezp_drugich
                 Cyfrp = Trim(Str(kopia_Cyfrp))
                 ' Pozycja Punktu na bazie Pozycji Xs + 1. Jak za mało jest miejsc po przecinku to doklejam ZERA
@@ -439,8 +441,10 @@ Public Class frmMouse
                 NotifyIcon1.Text = Cyfr & Units
             Case " km"
                 ' There are 100000 cm in a km, and three decimals are shown, i.e. whole metres.
-                ' For example, 250000 cm shows "2,500 km".
+                ' For example, 250000 cm shows "2,500 km". Less than 1 m is shown as 0,000 km, since
+                ' Str writes so small a value with an exponent.
                 kopia_Cyfrp = Przebieg_Cm / 100000
+                If kopia_Cyfrp < 0.001 Then kopia_Cyfrp = 0
                 ' Symulacja przecinka w tym przypadku za pomocą dwóch pól bezpr_cyfr i bezp_drugich
                 Cyfrp = Trim(Str(kopia_Cyfrp))
                 ' Pozycja Punktu na bazie Pozycji Xs + 1. Jak za mało jest miejsc po przecinku to doklejam ZERA
