@@ -191,6 +191,7 @@ Public Class frmMouse
             ' Oznacza automatyczne załączanie jako włączone
             AutostartToolStripMenuItem.Checked = True
         End If
+        Test_Registry.Close()
 
         ' Sprawdza nazwę ustawianą 
         ustawienie = GetSetting(My.Application.Info.Title, "Ustawienia", "Wynik", "")
@@ -930,6 +931,7 @@ Public Class frmMouse
             PrintLine(1, Tmp2)
             FileClose(1)
         Next Klucz_Zawartosc1
+        Klucz.Close()
     End Sub
 
     ''' <summary>
