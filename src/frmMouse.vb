@@ -868,7 +868,7 @@ Public Class frmMouse
         End
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Eksport.Click
+    Private Sub Eksport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Eksport.Click
         Dim ofd As New SaveFileDialog
         Dim Tmp1, Tmp2 As String
         Dim Data As Date
