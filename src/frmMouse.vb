@@ -320,7 +320,7 @@ Public Class frmMouse
         Dim bezpr_cyfr, bezpr_drugich As String
         Dim bezpr_pozycja As Long
 
-        Dim Cyfr, Drugich As String
+        Dim Cyfr As String
         Dim Cyfrp As String
         Dim prefix As String
 
@@ -579,22 +579,22 @@ Public Class frmMouse
             ' Dzięki temu podając jej wektory mfierzy
             ' Mysz zmierzy jednocześnie odległość obu osi
             If x.X > Mouse_X_Tmp Then
-                Dx = CSng(x.X - Mouse_X_Tmp)
+                Dx = x.X - Mouse_X_Tmp
             Else
-                Dx = CSng(Mouse_X_Tmp - x.X)
+                Dx = Mouse_X_Tmp - x.X
             End If
             Mouse_X_Tmp = x.X
             If x.Y > Mouse_Y_Tmp Then
-                Dy = CSng(x.Y - Mouse_Y_Tmp)
+                Dy = x.Y - Mouse_Y_Tmp
             Else
-                Dy = CSng(Mouse_Y_Tmp - x.Y)
+                Dy = Mouse_Y_Tmp - x.Y
             End If
             Mouse_Y_Tmp = x.Y
             ' This is the straight-line pixel distance, e.g. Dx 3 and Dy 4 add 5. Przebieg_Px is a
             ' Long, so the root is rounded on assignment: a 1,1 step adds 1 rather than 1.41.
-            Przebieg_Px = Przebieg_Px + Math.Sqrt(CDbl((Dx * Dx) + (Dy * Dy)))
+            Przebieg_Px = Przebieg_Px + Math.Sqrt((Dx * Dx) + (Dy * Dy))
             ' Przebieg w cm 
-            Przebieg_Cm = Przebieg_Cm + Math.Sqrt(CDbl((Dx * Dx) + (Dy * Dy))) * ((Ekran_X_Dz + Ekran_Y_Dz) / 2)
+            Przebieg_Cm = Przebieg_Cm + Math.Sqrt((Dx * Dx) + (Dy * Dy)) * ((Ekran_X_Dz + Ekran_Y_Dz) / 2)
             ' Aktualizuje Label2 Wynikiem odległości
             Call Wyswietl_Wynik()
         End If
