@@ -939,11 +939,10 @@ Public Class frmMouse
     ''' are.
     ''' </summary>
     Private Sub Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Reset.Click
-        Dim i As Long
+        Dim i As DialogResult
         Dim Data As Date
         i = MessageBox.Show("Skasowane zostaną wyniki pomiaru!" & Chr(10) & "Data rozpoczęcia pomiaru zostanie ustawiona na dzisiejszą." & Chr(10) & "Ustawienia użytkownika pozostaną bez zmian.", "Czy skasować wyniki?", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning)
-        ' 1= OK 2= Cancel
-        If i = 1 Then
+        If i = Windows.Forms.DialogResult.OK Then
             tmrMouse.Enabled = False
 
             SaveSetting(My.Application.Info.Title, "Ustawienia", "Przebieg_Px", "0")
