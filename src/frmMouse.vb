@@ -142,7 +142,7 @@ Public Class frmMouse
         Loop While i <= 200
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         ' Pamięta tylko wtedy jak jest ZMIANA iNIE jest to start załączenia.
         If Start_F Then
             ' Skips the registry write when the value did not change.
@@ -157,7 +157,7 @@ Public Class frmMouse
         End If
     End Sub
 
-    Private Sub ComboBox2_SelectedIndexChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
+    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         ' Pamięta tylko wtedy jak jest ZMIANA i NIE jest to start załączenia.
         If Start_F Then
             If Val(ComboBox2.Text) = Ekran_Y_Cm Then
